@@ -129,9 +129,9 @@ Public Class xSleep
             End If
             If xWDCont Then
                 ' Hours from now until xWDAlt tomorrow. With xWDAlt 8 at 17:xx: (24 - 17) + 8 =
-                ' 15, then 15 * 3600 = 54000, which Timer.Interval reads as milliseconds.
+                ' 15, then 15 * 3600000 = 54000000 milliseconds, so the countdown ends at 08:xx.
                 ContMinutes = ((24 - appTS.Hours) + xWDAlt)
-                ContMinutes = ContMinutes * 3600
+                ContMinutes = ContMinutes * 3600000
                 ' The countdown is armed only once, so later ticks in the same evening do not
                 ' restart it.
                 If xContTimer.Enabled = False Then
@@ -148,7 +148,7 @@ Public Class xSleep
         End If
         Try
             ' WriteKeepAlive traps its own exceptions and reports through its Boolean result.
-            WriteKeepAlive(txtFileStr, appFileInfo.ToString)
+            If Not WriteKeepAlive(txtFileStr, appFileInfo.ToString) Then Return ReadWriteError()
         Catch ex As Exception
             ReadWriteError()
         End Try
@@ -165,7 +165,7 @@ Public Class xSleep
         ' delete.
         If Drive2 = True Then
             Try
-                WriteKeepAlive(txtFileStr, appFileInfoDrive2.ToString)
+                If Not WriteKeepAlive(txtFileStr, appFileInfoDrive2.ToString) Then Return ReadWriteError()
                 appFileInfoDrive2.Delete()
             Catch ex As Exception
                 ReadWriteError()
@@ -173,7 +173,7 @@ Public Class xSleep
         End If
         If Drive3 = True Then
             Try
-                WriteKeepAlive(txtFileStr, appFileInfoDrive3.ToString)
+                If Not WriteKeepAlive(txtFileStr, appFileInfoDrive3.ToString) Then Return ReadWriteError()
                 appFileInfoDrive3.Delete()
             Catch ex As Exception
                 ReadWriteError()
@@ -181,7 +181,7 @@ Public Class xSleep
         End If
         If Drive4 = True Then
             Try
-                WriteKeepAlive(txtFileStr, appFileInfoDrive4.ToString)
+                If Not WriteKeepAlive(txtFileStr, appFileInfoDrive4.ToString) Then Return ReadWriteError()
                 appFileInfoDrive4.Delete()
             Catch ex As Exception
                 ReadWriteError()
@@ -237,6 +237,8 @@ Public Class xSleep
 
         My.Settings.WritePath = thePath
         appWritePath = thePath
+        appFileInfo = New System.IO.FileInfo(strFile)
+        xSleepToolTip.SetToolTip(PathLabel, appWritePath)
 
         pathLen = Nothing
         lenPos = Nothing
