@@ -16,9 +16,9 @@ Public Class xSleepOpt
         Me.Top = xSleep.Top + 10
 
         If xSleep.xAR = True Then
-            ' Setting Checked raises CheckStateChanged, so the autorun value is rewritten in the
-            ' registry on every load while xAR is True.
-            AutoStartCheckBox.Checked = True
+            ' Setting CheckState raises CheckStateChanged (under Mono too, where setting Checked does
+            ' not), so the autorun value is rewritten in the registry on every load while xAR is True.
+            AutoStartCheckBox.CheckState = CheckState.Checked
         End If
 
         If xSleep.xWD = True Then

@@ -18,6 +18,9 @@ Public Class OptionsTests
             Assert.Equal(Chr(34) & Application.ExecutablePath & Chr(34) & " /m", run.GetValue("xSleep"))
         End Using
         Assert.True(Settings.Autorun)
+        options.CloseButton.PerformClick()
+        options = OpenOptions(main)
+        Assert.Equal("Enabled", options.AutoStartCheckBox.Text)
 
         options.AutoStartCheckBox.CheckState = CheckState.Unchecked
         Using run = Registry.LocalMachine.OpenSubKey(Settings.RegKey)
