@@ -261,6 +261,7 @@ Public Class xSleep
         Catch ex As Exception
 
         End Try
+        XSleepNotifyIcon.Visible = False
     End Sub
 
     Private Sub xSleep_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -166,6 +166,8 @@ Public Class MainWindowTests
         Assert.True(main.Visible)
         main.ExitToolStripMenuItem1.PerformClick()
         Assert.True(main.IsDisposed)
+        ' A tray icon still shown when the window goes keeps Mono's process from ending.
+        Assert.False(main.XSleepNotifyIcon.Visible)
     End Sub
 
     <Fact>
