@@ -25,6 +25,7 @@ Public Class xSleepOpt
             WDCheckBox.Checked = True
             ' xWDAlt must lie within the control's 0–10 range or setting Value throws.
             AltNumericUpDown.Value = xSleep.xWDAlt
+            continuousCheckBox.Checked = xSleep.xWDCont
         End If
     End Sub
     Private Sub AutoStartCheckBox_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoStartCheckBox.CheckStateChanged

@@ -39,7 +39,8 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub WorkingDayShowsTheStartHourAndCloseStoresIt()
-        Dim options = OpenOptions(NewStart(NewFolder()))
+        Dim main = NewStart(NewFolder())
+        Dim options = OpenOptions(main)
         options.WDCheckBox.Checked = True
         Assert.True(options.AltNumericUpDown.Visible AndAlso options.continuousCheckBox.Visible)
         Assert.True(Settings.WorkingDay)
@@ -51,6 +52,10 @@ Public Class OptionsTests
         options.CloseButton.PerformClick()
         Assert.Equal(8, Settings.AltTime)
         Assert.True(options.IsDisposed)
+
+        options = OpenOptions(main)
+        Assert.Equal({True, True}, {options.WDCheckBox.Checked, options.continuousCheckBox.Checked})
+        Assert.Equal(8D, options.AltNumericUpDown.Value)
     End Sub
 
     <Fact>
