@@ -128,9 +128,11 @@ Public Class xSleep
                 ContHours = ((appTS.Hours) - xWDAlt)
             End If
             If xWDCont Then
-                ' Hours from now until xWDAlt tomorrow. With xWDAlt 8 at 17:xx: (24 - 17) + 8 =
+                ' Hours from now until the next xWDAlt. With xWDAlt 8 at 17:xx: (24 - 17) + 8 =
                 ' 15, then 15 * 3600000 = 54000000 milliseconds, so the countdown ends at 08:xx.
+                ' Before xWDAlt the next one is today's: at 07:xx (24 - 7) + 8 = 25 becomes 1.
                 ContMinutes = ((24 - appTS.Hours) + xWDAlt)
+                If ContMinutes > 24 Then ContMinutes = ContMinutes - 24
                 ContMinutes = ContMinutes * 3600000
                 ' The countdown is armed only once, so later ticks in the same evening do not
                 ' restart it.
@@ -194,6 +196,10 @@ Public Class xSleep
     Private Sub xContTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xContTimer.Tick
         If xWD = True And ControlButton.Text = xStart Then
             Dim xContHour As Integer = DateTime.Now.TimeOfDay.Hours
+            ' The writer's own tick checks the hours, and outside them stops and re-arms this
+            ' countdown, so the restart is let through whatever the hour. With the real hour, a
+            ' countdown that ends late (after sleep) could keep firing outside xWDAlt to 11 at its
+            ' old interval and never restart the writer.
             xContHour = 10
             If xWDAlt <= xContHour And xContHour <= 11 Then
                 ControlButton_Click(Nothing, Nothing)

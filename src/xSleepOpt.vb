@@ -33,19 +33,21 @@ Public Class xSleepOpt
             Try
                 ' The quotes keep a path containing spaces as one command.
                 xSleepHDAR.SetValue("xSleep", (Chr(34) & Application.ExecutablePath.ToString & Chr(34) & " /m"))
+                ' xAR changes only with the Run value, so it keeps telling whether autorun is set.
+                xSleep.xAR = AutoStartCheckBox.Checked
             Catch ex As Exception
                 MsgBox("Restart using 'Run as Administrator'.", , "Requires Elevation")
             End Try
             AutoStartCheckBox.Text = "Enabled"
-            xSleep.xAR = AutoStartCheckBox.Checked
         Else
             Try
                 ' False means no exception when the value is absent.
                 xSleepHDAR.DeleteValue("xSleep", False)
+                xSleep.xAR = AutoStartCheckBox.Checked
             Catch ex As Exception
+                MsgBox("Restart using 'Run as Administrator'.", , "Requires Elevation")
             End Try
             AutoStartCheckBox.Text = "Disabled"
-            xSleep.xAR = AutoStartCheckBox.Checked
         End If
     End Sub
 
@@ -69,15 +71,13 @@ Public Class xSleepOpt
             xSleep.xWD = WDCheckBox.Checked
             continuousCheckBox.Visible = True
         Else
-            If AutoStartCheckBox.Checked = False Then
-                WDCheckBox.Text = "Disabled"
-                AltWDLabel.Visible = False
-                AltNumericUpDown.Visible = False
-                AMLabel.Visible = False
-                xSleepPictureBox.Image = My.Resources.alarmclock48x
-                xSleep.xWD = WDCheckBox.Checked
-                continuousCheckBox.Visible = False
-            End If
+            WDCheckBox.Text = "Disabled"
+            AltWDLabel.Visible = False
+            AltNumericUpDown.Visible = False
+            AMLabel.Visible = False
+            xSleepPictureBox.Image = My.Resources.alarmclock48x
+            xSleep.xWD = WDCheckBox.Checked
+            continuousCheckBox.Visible = False
         End If
     End Sub
 
@@ -95,6 +95,10 @@ Public Class xSleepOpt
         ElseIf continuousCheckBox.Checked = False Then
             xSleep.xWDCont = False
         End If
+    End Sub
+
+    Private Sub xSleepOpt_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If xSleepHDAR IsNot Nothing Then xSleepHDAR.Close()
     End Sub
 
     Private Sub AutoStartCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoStartCheckBox.CheckedChanged

@@ -21,6 +21,11 @@ Public Class OptionsTests
         options.CloseButton.PerformClick()
         options = OpenOptions(main)
         Assert.Equal("Enabled", options.AutoStartCheckBox.Text)
+        ' Working Day turns off while Autorun is on too.
+        options.WDCheckBox.Checked = True
+        options.WDCheckBox.Checked = False
+        Assert.False(Settings.WorkingDay)
+        Assert.Equal("Disabled", options.WDCheckBox.Text)
 
         options.AutoStartCheckBox.CheckState = CheckState.Unchecked
         Using run = Registry.LocalMachine.OpenSubKey(Settings.RegKey)
@@ -35,6 +40,12 @@ Public Class OptionsTests
         Dim options = OpenOptions(main)
         Dim said = CloseModals(Sub() options.AutoStartCheckBox.CheckState = CheckState.Checked)
         Assert.Equal({"Restart using 'Run as Administrator'."}, said)
+
+        ' Turning it off there says so too, and Autorun stays on as the Run value does.
+        Settings.Autorun = True
+        said = CloseModals(Sub() options.AutoStartCheckBox.CheckState = CheckState.Unchecked)
+        Assert.Equal({"Restart using 'Run as Administrator'."}, said)
+        Assert.True(Settings.Autorun)
     End Sub
 
     <Fact>
@@ -91,7 +102,8 @@ Public Class OptionsTests
         Tick(main.xSleepTimer)
         Assert.False(main.xSleepTimer.Enabled)
         Assert.True(main.xContTimer.Enabled)
-        Assert.Equal(((24 - hour) + hour + 1) * 3600000, main.xContTimer.Interval)
+        ' Before the start hour the next one is today's, an hour away.
+        Assert.Equal(3600000, main.xContTimer.Interval)
 
         Settings.AltTime = 8
         Tick(main.xContTimer)
