@@ -544,8 +544,7 @@ Public Class xSleep
     End Property
     Private Property MultiDrive() As Boolean
         Get
-            ' The first operand is always True, so the result equals the stored setting.
-            Return (xMultiDrive Or Not xMultiDrive) AndAlso My.Settings.xMultiDrive
+            Return My.Settings.xMultiDrive
         End Get
         Set(ByVal Value As Boolean)
             My.Settings.xMultiDrive = Value
@@ -554,7 +553,7 @@ Public Class xSleep
     End Property
     Private Property Drive2() As Boolean
         Get
-            Return (xDrive2 Or Not xDrive2) AndAlso My.Settings.xDrive2
+            Return My.Settings.xDrive2
         End Get
         Set(ByVal Value As Boolean)
             My.Settings.xDrive2 = Value
@@ -563,7 +562,7 @@ Public Class xSleep
     End Property
     Private Property Drive3() As Boolean
         Get
-            Return (xDrive3 Or Not xDrive3) AndAlso My.Settings.xDrive3
+            Return My.Settings.xDrive3
         End Get
         Set(ByVal Value As Boolean)
             My.Settings.xDrive3 = Value
@@ -572,7 +571,7 @@ Public Class xSleep
     End Property
     Private Property Drive4() As Boolean
         Get
-            Return (xDrive4 Or Not xDrive4) AndAlso My.Settings.XDrive4
+            Return My.Settings.XDrive4
         End Get
         Set(ByVal Value As Boolean)
             My.Settings.XDrive4 = Value
