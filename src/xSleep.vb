@@ -16,8 +16,8 @@ Public Class xSleep
     Dim cntErrorMsg As String = (My.Settings.xSleepErr)
     Dim appFile As String = (My.Settings.xSleep)
     Dim txtFileStr As String = (My.Settings.xSleepMsg)
-    Dim appFileExt As String = (My.Settings.FileExt.ToString)
-    Dim appWritePath As String = (My.Settings.WritePath.ToString)
+    Dim appFileExt As String = (My.Settings.FileExt)
+    Dim appWritePath As String = (My.Settings.WritePath)
     Dim appMinutes As String = (My.Settings.Minutes.ToString)
     Dim appAutorun As Boolean = (My.Settings.Autorun)
     Dim appWorkingDay As Boolean = (My.Settings.WorkingDay)
@@ -75,10 +75,10 @@ Public Class xSleep
         ' Length is used as a Boolean, so an empty path (0) skips the update.
         If xSleepFolderBD1.SelectedPath.Length Then
             Me.ControlButton.Enabled = True
-            Dim StrPath1 As String = Microsoft.VisualBasic.Left(xSleepFolderBD1.SelectedPath.ToString(), 15)
+            Dim StrPath1 As String = Microsoft.VisualBasic.Left(xSleepFolderBD1.SelectedPath, 15)
             Me.PathLabel.Text = (StrPath1 + xStrPad)
             Me.PathLabel.Visible = True
-            Call ChangePath(xSleepFolderBD1.SelectedPath.ToString())
+            Call ChangePath(xSleepFolderBD1.SelectedPath)
         Else
             Exit Sub
         End If
@@ -716,7 +716,7 @@ Public Class xSleep
         My.Settings.xSleep = ("xSleepKeepAlive")
         appFile = My.Settings.xSleep
 
-        My.Settings.Minutes = CDec("2")
+        My.Settings.Minutes = 2
         appMinutes = CType(My.Settings.Minutes, String)
 
         ' The getter rebuilds strFileInfo from the reset fields, then the setter rebuilds
@@ -734,7 +734,7 @@ Public Class xSleep
         Dim bytFileExt As Boolean = (False)
 
         '//Start Verification process by first validating the file extension for proper format.
-        If appFileExt.ToString.IndexOf(".") = 0 And IsAlphaNumeric(appFile) = (True) Then
+        If appFileExt.IndexOf(".") = 0 And IsAlphaNumeric(appFile) = (True) Then
             bytFilename = (True)
             bytFileExt = (True)
         End If
@@ -749,7 +749,7 @@ Public Class xSleep
 
         ' The label shows 15 characters plus xStrPad. The tooltip holds the full path.
         PathLabel.Text = (Microsoft.VisualBasic.Left(PathLabel.Text, 15) + xStrPad)
-        xSleepToolTip.SetToolTip(PathLabel, appWritePath.ToString)
+        xSleepToolTip.SetToolTip(PathLabel, appWritePath)
 
         Return True
     End Function
@@ -770,8 +770,7 @@ Public Class xSleep
     ''' </summary>
     Private Function DriveFinder(ByVal findstr As String, ByVal delimitedtxt As String)
         ' Declares a string array and fill it by dividing the delimited string.
-        Dim stringToSearch As String = delimitedtxt
-        Dim arr As String() = stringToSearch.Split(New Char() {","c})
+        Dim arr As String() = delimitedtxt.Split(New Char() {","c})
 
         ' Declares a delegated sub to perform the search.
         Dim pFindWord As New Predicate(Of String)(AddressOf FindWord)

@@ -32,7 +32,7 @@ Public Class xSleepOpt
         If AutoStartCheckBox.Checked = True Then
             Try
                 ' The quotes keep a path containing spaces as one command.
-                xSleepHDAR.SetValue("xSleep", (Chr(34) & Application.ExecutablePath.ToString & Chr(34) & " /m"))
+                xSleepHDAR.SetValue("xSleep", (Chr(34) & Application.ExecutablePath & Chr(34) & " /m"))
                 ' xAR changes only with the Run value, so it keeps telling whether autorun is set.
                 xSleep.xAR = AutoStartCheckBox.Checked
             Catch ex As Exception
