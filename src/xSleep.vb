@@ -114,7 +114,7 @@ Public Class xSleep
 
     Private Function xSleepTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xSleepTimer.Tick
 
-        Dim ContMinutes As Integer
+        Dim ContInterval As Integer
         Dim ContHours As Integer
 
         If xWD Then
@@ -131,13 +131,13 @@ Public Class xSleep
                 ' Hours from now until the next xWDAlt. With xWDAlt 8 at 17:xx: (24 - 17) + 8 =
                 ' 15, then 15 * 3600000 = 54000000 milliseconds, so the countdown ends at 08:xx.
                 ' Before xWDAlt the next one is today's: at 07:xx (24 - 7) + 8 = 25 becomes 1.
-                ContMinutes = ((24 - appTS.Hours) + xWDAlt)
-                If ContMinutes > 24 Then ContMinutes = ContMinutes - 24
-                ContMinutes = ContMinutes * 3600000
+                ContInterval = ((24 - appTS.Hours) + xWDAlt)
+                If ContInterval > 24 Then ContInterval = ContInterval - 24
+                ContInterval = ContInterval * 3600000
                 ' The countdown is armed only once, so later ticks in the same evening do not
                 ' restart it.
                 If xContTimer.Enabled = False Then
-                    xContTimer.Interval = ContMinutes
+                    xContTimer.Interval = ContInterval
                     xContTimer.Enabled = True
                 End If
             End If
@@ -684,12 +684,12 @@ Public Class xSleep
     Private Function WriteKeepAlive(ByVal strData As String,
         ByVal FullPath As String, Optional ByVal ErrInfo As String = Nothing) As Boolean
         Dim bAns As Boolean = False
-        Dim objReader As System.IO.StreamWriter
+        Dim objWriter As System.IO.StreamWriter
         Try
             ' StreamWriter creates the file or overwrites an existing one.
-            objReader = New System.IO.StreamWriter(FullPath)
-            objReader.Write(strData)
-            objReader.Close()
+            objWriter = New System.IO.StreamWriter(FullPath)
+            objWriter.Write(strData)
+            objWriter.Close()
             bAns = True
         Catch Ex As Exception
             ' ErrInfo is ByVal, so the message stays inside this function.
